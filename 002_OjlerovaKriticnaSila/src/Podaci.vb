@@ -1,0 +1,294 @@
+''' <summary>
+''' Input form for the buckling check. The button text doubles as the mode flag: "Racunaj" means the
+''' inputs are editable, and "Ponovi unos" means results are shown and the inputs are locked.
+''' </summary>
+Public Class Podaci
+
+
+#Region "IMPLEMENTATION"
+#Region "PRIVATE DATA"
+    ''' <summary>
+    ''' Set only by UsvojiBeta. The same strings serve as report text and as Select Case keys in
+    ''' Proracun, so they must match exactly. While this is empty, no case matches and no sketch is
+    ''' loaded.
+    ''' </summary>
+    Private tipKonturnihUslova As String = ""
+#End Region
+
+
+#Region "REALIZACIJA OBRADE DOGADJAJA"
+    ''' <summary>
+    ''' Validation runs on both presses. On the "Ponovi unos" press the inputs are locked and
+    ''' unchanged since they last passed, so they pass again.
+    ''' </summary>
+    Public Sub ButtonProracun_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonProracun.Click
+        Dim ControlaZaPristupKontrolama As Control
+        Dim Izvestaj As String
+
+        Izvestaj = ProveraPodataka()
+        If Izvestaj <> "" Then
+            MsgBox(Izvestaj, vbInformation, "Greska u unosu podataka za proracun!")
+            Exit Sub
+        End If
+
+        Try
+            ' The text must be flipped before Proracun is called, because Proracun reads it to
+            ' decide between building the report and clearing it.
+            If ButtonProracun.Text = "Racunaj" Then                                   'RACUNANJE
+                ButtonProracun.Text = "Ponovi unos"
+                ' Locking both group boxes keeps the shown inputs and beta in step with the report
+                ' until the user asks to re-enter.
+                For Each ControlaZaPristupKontrolama In GroupBox1.Controls
+                    ControlaZaPristupKontrolama.Enabled = False
+                Next
+                For Each ControlaZaPristupKontrolama In GroupBox2.Controls
+                    ControlaZaPristupKontrolama.Enabled = False
+                Next
+            Else                                                                      'PONOVNI UNOS
+                ButtonProracun.Text = "Racunaj"
+                For Each ControlaZaPristupKontrolama In GroupBox1.Controls
+                    ControlaZaPristupKontrolama.Enabled = True
+                Next
+                For Each ControlaZaPristupKontrolama In GroupBox2.Controls
+                    ControlaZaPristupKontrolama.Enabled = True
+                Next
+            End If
+
+            Proracun()
+            If ButtonProracun.Text = "Ponovi unos" Then
+                Grafik("ne")
+            Else
+                Grafik("da")
+            End If
+
+        Catch ex As Exception
+            ' Any failure, including a missing sketch file, puts the form back into input mode
+            ' with empty results and a hidden sketch.
+            MsgBox(ex.ToString, vbInformation, "Izvestaj!")
+            ButtonProracun.Text = "Racunaj"
+            For Each ControlaZaPristupKontrolama In GroupBox1.Controls
+                ControlaZaPristupKontrolama.Enabled = True
+            Next
+            For Each ControlaZaPristupKontrolama In GroupBox2.Controls
+                ControlaZaPristupKontrolama.Enabled = True
+            Next
+            rezultatiProracuna.TextBoxRezultati.Text = ""
+            skicaStuba.PictureBoxSkica.Visible = False
+            Grafik("da")
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' CheckedChanged fires for both the button being cleared and the one being set, so UsvojiBeta
+    ''' runs twice per switch. It reads the current state, so both runs give the same result.
+    ''' </summary>
+    Private Sub RadioButtonProstaGreda_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButtonProstaGreda.CheckedChanged
+        Try
+            UsvojiBeta()
+        Catch ex As Exception
+            MsgBox(ex.ToString, vbInformation, "Izvestaj!")
+        End Try
+    End Sub
+
+    Private Sub RadioButtonKonzolniStap_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButtonKonzolniStap.CheckedChanged
+        Try
+            UsvojiBeta()
+        Catch ex As Exception
+            MsgBox(ex.ToString, vbInformation, "Izvestaj!")
+        End Try
+    End Sub
+
+    Private Sub RadioButtonJednostranoUkljestenStap_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButtonJednostranoUkljestenStap.CheckedChanged
+        Try
+            UsvojiBeta()
+        Catch ex As Exception
+            MsgBox(ex.ToString, vbInformation, "Izvestaj!")
+        End Try
+    End Sub
+
+    Private Sub RadioButtonObostranoUkljestenStap_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButtonObostranoUkljestenStap.CheckedChanged
+        Try
+            UsvojiBeta()
+        Catch ex As Exception
+            MsgBox(ex.ToString, vbInformation, "Izvestaj!")
+        End Try
+    End Sub
+#End Region
+
+#Region "PRIVATE PROCEDURES"
+    ''' <summary>
+    ''' Collects every problem, one per line, instead of stopping at the first. An empty string
+    ''' means all inputs are valid.
+    ''' </summary>
+    Private Function ProveraPodataka() As String
+        Dim Izvestaj As String = ""
+        Dim pomVrednost As Double = 0
+
+        If Not IsNumeric(TextBoxI.Text) Then
+            Izvestaj &= ("Moment inercije mora biti brojcana vrednost." & vbCrLf)
+        Else
+            pomVrednost = System.Convert.ToDouble(TextBoxI.Text)
+            If pomVrednost <= 0 Then
+                Izvestaj &= ("Moment inercije mora biti brojcana vrednost veca od nule." & vbCrLf)
+            End If
+        End If
+
+        If Not IsNumeric(TextBoxA.Text) Then
+            Izvestaj &= ("Povrsina preseka mora biti brojcana vrednost." & vbCrLf)
+        Else
+            pomVrednost = System.Convert.ToDouble(TextBoxA.Text)
+            If pomVrednost <= 0 Then
+                Izvestaj &= ("Povrsina preseka mora biti brojcana vrednost veca od nule." & vbCrLf)
+            End If
+        End If
+
+        If Not IsNumeric(TextBoxL.Text) Then
+            Izvestaj &= ("Raspon mora biti brojcana vrednost." & vbCrLf)
+        Else
+            pomVrednost = System.Convert.ToDouble(TextBoxL.Text)
+            If pomVrednost <= 0 Then
+                Izvestaj &= ("Raspon mora biti brojcana vrednost veca od nule." & vbCrLf)
+            End If
+        End If
+
+
+        If Not IsNumeric(TextBoxE.Text) Then
+            Izvestaj &= ("Modul elasticnosti mora biti brojcana vrednost." & vbCrLf)
+        Else
+            pomVrednost = System.Convert.ToDouble(TextBoxE.Text)
+            If pomVrednost <= 0 Then
+                Izvestaj &= ("Modul elasticnosti mora biti brojcana vrednost veca od nule." & vbCrLf)
+            End If
+        End If
+
+        If Not IsNumeric(TextBoxBeta.Text) Then
+            Izvestaj &= ("Koeficijent izvijanja mora biti brojcana vrednost." & vbCrLf)
+        Else
+            pomVrednost = System.Convert.ToDouble(TextBoxBeta.Text)
+            If pomVrednost <= 0 Then
+                Izvestaj &= ("Koeficijent izvijanja mora biti brojcana vrednost veca od nule." & vbCrLf)
+            End If
+        End If
+
+        If Not IsNumeric(TextBoxKoefZaNapon.Text) Then
+            Izvestaj &= ("Koeficijent za napon mora biti brojcana vrednost." & vbCrLf)
+        Else
+            pomVrednost = System.Convert.ToDouble(TextBoxKoefZaNapon.Text)
+            ' The factor must lie strictly between 0 and 1, so 0.8 passes and 1 does not.
+            If pomVrednost <= 0 Or pomVrednost >= 1 Then
+                Izvestaj &= ("Koeficijent za napon mora biti brojcana vrednost veca od nule a manja od jedinice." & vbCrLf)
+            End If
+        End If
+
+        If Not IsNumeric(TextBoxNaponNaGraniciRazvlacenja.Text) Then
+            Izvestaj &= ("Napon na granici razvlacenja mora biti brojcana." & vbCrLf)
+        Else
+            pomVrednost = System.Convert.ToDouble(TextBoxNaponNaGraniciRazvlacenja.Text)
+            If pomVrednost <= 0 Then
+                Izvestaj &= ("Napon na granici razvlacenja mora biti brojcana vrednost veca od nule." & vbCrLf)
+            End If
+        End If
+
+        Return Izvestaj
+    End Function
+
+    ''' <summary>
+    ''' Overwrites any beta typed by hand whenever the support type changes. The Else branch also
+    ''' covers the state where no button is checked.
+    ''' </summary>
+    Private Sub UsvojiBeta()
+        If RadioButtonProstaGreda.Checked Then
+            TextBoxBeta.Text = System.Convert.ToString(1.0)
+            tipKonturnihUslova = "Prosto oslonjen stap"
+        ElseIf RadioButtonKonzolniStap.Checked Then
+            TextBoxBeta.Text = System.Convert.ToString(2.0)
+            tipKonturnihUslova = "Konzolni stap"
+        ElseIf RadioButtonJednostranoUkljestenStap.Checked Then
+            TextBoxBeta.Text = System.Convert.ToString(0.7)
+            tipKonturnihUslova = "Jednostrano ukljesten stap"
+        Else
+            TextBoxBeta.Text = System.Convert.ToString(0.5)
+            tipKonturnihUslova = "Obostrano ukljesten stap"
+        End If
+    End Sub
+
+    Private Sub Proracun()
+        Dim ulazniPodaci As New UlazniPodaci
+        Dim ProracunOsnovnihVelicina As New Proracun
+        Dim vrednostKriticneSile As Double = 0
+        Dim duzinaIzvijanja As Double
+
+        ' Form units are converted to SI: I = 171 cm4 gives 1.71e-6 m4, A = 10.6 cm2 gives 1.06e-3
+        ' m2, E = 210 GPa gives 2.1e11 Pa, and 360 MPa gives 3.6e8 Pa. Raspon stays in metres.
+        With ulazniPodaci
+            .MomentInercije = System.Convert.ToDouble(TextBoxI.Text) * 1.0E-8
+            .PovrsinaPreseka = System.Convert.ToDouble(TextBoxA.Text) * 0.0001
+            .ModulElasticnosti = System.Convert.ToDouble(TextBoxE.Text) * 1000000000.0
+            .Raspon = System.Convert.ToDouble(TextBoxL.Text)
+            .KoeficijentDuzineIzvijanja = System.Convert.ToDouble(TextBoxBeta.Text)
+            .KoeficijentZaNapon = System.Convert.ToDouble(TextBoxKoefZaNapon.Text)
+            .NaponNaGraniciRazvlacenja = System.Convert.ToDouble(TextBoxNaponNaGraniciRazvlacenja.Text) * 1000000.0
+        End With
+
+        If ButtonProracun.Text = "Ponovi unos" Then
+            Dim cg As String
+            skicaStuba.PictureBoxSkica.Visible = True
+            cg = tipKonturnihUslova
+            ' Sketches load from the "skice stubova" folder beside the executable. A missing file
+            ' throws, and the click handler catches it.
+            Select Case cg
+                Case "Prosto oslonjen stap"
+                    skicaStuba.PictureBoxSkica.Image = Drawing.Image.FromFile(Application.StartupPath.ToString & "\skice stubova\prosto oslonjen stap.jpg")
+                Case "Konzolni stap"
+                    skicaStuba.PictureBoxSkica.Image = Drawing.Image.FromFile(Application.StartupPath.ToString & "\skice stubova\konzolni stap.jpg")
+                Case "Jednostrano ukljesten stap"
+                    skicaStuba.PictureBoxSkica.Image = Drawing.Image.FromFile(Application.StartupPath.ToString & "\skice stubova\jednostrano ukljesten stap.jpg")
+                Case "Obostrano ukljesten stap"
+                    skicaStuba.PictureBoxSkica.Image = Drawing.Image.FromFile(Application.StartupPath.ToString & "\skice stubova\obostrano ukljesten stap.jpg")
+            End Select
+
+            With rezultatiProracuna.TextBoxRezultati
+                .Text = "ULAZNI PODACI ZA PRORACUN" & vbCrLf & vbCrLf
+                .Text &= "Tip stapa: " & tipKonturnihUslova & vbCrLf
+                ' Report values are converted back to form units so they read as entered.
+                .Text &= "Moment inercije preseka: I = " & (ulazniPodaci.MomentInercije * 100000000.0).ToString & " [cm4]" & vbCrLf
+                .Text &= "Povrsina preseka: A = " & (ulazniPodaci.PovrsinaPreseka * 10000.0).ToString & " [cm2]" & vbCrLf
+                .Text &= "Modul elasticnosti: E = " & (ulazniPodaci.ModulElasticnosti / 1000000000.0).ToString & " [GPa]" & vbCrLf
+                .Text &= "Raspon: L = " & ulazniPodaci.Raspon.ToString & " [m]" & vbCrLf
+                .Text &= "Koeficijent duzine izvijanja: beta = " & ulazniPodaci.KoeficijentDuzineIzvijanja.ToString & vbCrLf
+                ' Buckling length is beta times span; with the defaults, 1 x 10 m gives 10 m.
+                duzinaIzvijanja = ulazniPodaci.KoeficijentDuzineIzvijanja * ulazniPodaci.Raspon
+                .Text &= "Duzina izvijanja: Lo = " & duzinaIzvijanja.ToString & " [m]" & vbCrLf
+                .Text &= "Koeficijent za proracun napona na granici proporcionalnosti: " & ulazniPodaci.KoeficijentZaNapon.ToString & vbCrLf
+                .Text &= "Napon na granici razvlacenja: SigmaV = " & (ulazniPodaci.NaponNaGraniciRazvlacenja / 1000000.0).ToString & " [MPa]" & vbCrLf & vbCrLf & vbCrLf
+                .Text &= "REZULTATI PRORACUNA" & vbCrLf & vbCrLf
+                ' vrednostKriticneSile is reused for every result, so each value must be appended
+                ' before the next call overwrites it. Dividing by 1000 gives the kN shown.
+                vrednostKriticneSile = ProracunOsnovnihVelicina.ProracunKriticneSile(ulazniPodaci.ModulElasticnosti, ulazniPodaci.MomentInercije, ulazniPodaci.KoeficijentDuzineIzvijanja, ulazniPodaci.Raspon) / 1000.0
+                .Text &= "Vrednost kriticne sile: Pkr = " & vrednostKriticneSile.ToString("0.0") & " [kN]" & vbCrLf
+                vrednostKriticneSile = ProracunOsnovnihVelicina.ProracunKriticnogNapona(ulazniPodaci.ModulElasticnosti, ulazniPodaci.MomentInercije, ulazniPodaci.KoeficijentDuzineIzvijanja, ulazniPodaci.Raspon, ulazniPodaci.PovrsinaPreseka) / 1000000.0
+                .Text &= "Kriticni napon: SigmaK = " & vrednostKriticneSile.ToString("0.0") & " [MPa]" & vbCrLf
+                vrednostKriticneSile = ProracunOsnovnihVelicina.ProracunPoluprecnikaInercije(ulazniPodaci.MomentInercije, ulazniPodaci.PovrsinaPreseka) * 100.0
+                .Text &= "Poluprecnik inercije: i = " & vrednostKriticneSile.ToString("0.000") & " [cm]" & vbCrLf
+                vrednostKriticneSile = ProracunOsnovnihVelicina.ProracunVitkosti(ulazniPodaci.MomentInercije, ulazniPodaci.KoeficijentDuzineIzvijanja, ulazniPodaci.Raspon, ulazniPodaci.PovrsinaPreseka)
+                .Text &= "Vitkost: lambda = " & vrednostKriticneSile.ToString("0.0") & vbCrLf
+                vrednostKriticneSile = ProracunOsnovnihVelicina.ProracunNaponaNaGraniciProporcionalnosti(ulazniPodaci.KoeficijentZaNapon, ulazniPodaci.NaponNaGraniciRazvlacenja) / 1000000.0
+                .Text &= "Napon na granici proporcionalnosti: SigmaP = " & vrednostKriticneSile.ToString("0.0") & " [MPa]" & vbCrLf
+                ' This is the three-argument overload of ProracunVitkosti, not the four-argument
+                ' one used for lambda above.
+                vrednostKriticneSile = ProracunOsnovnihVelicina.ProracunVitkosti(ulazniPodaci.ModulElasticnosti, ulazniPodaci.KoeficijentZaNapon, ulazniPodaci.NaponNaGraniciRazvlacenja)
+                .Text &= "Vitkost na granici proporcionalnosti: lambdaP = " & vrednostKriticneSile.ToString("0.0") & vbCrLf
+            End With
+        Else
+            ' Back in input mode, the previous report and sketch are cleared.
+            rezultatiProracuna.TextBoxRezultati.Text = ""
+            skicaStuba.PictureBoxSkica.Visible = False
+        End If
+    End Sub
+#End Region
+
+
+#End Region
+
+
+End Class
