@@ -212,11 +212,11 @@ Public Class Podaci
         End If
     End Sub
 
-    Private Sub Proracun()
+    ''' <summary>
+    ''' Reads the inputs into an UlazniPodaci, in SI units, for the report and the chart alike.
+    ''' </summary>
+    Private Function UlazniPodaciIzObrasca() As UlazniPodaci
         Dim ulazniPodaci As New UlazniPodaci
-        Dim ProracunOsnovnihVelicina As New Proracun
-        Dim vrednostKriticneSile As Double = 0
-        Dim duzinaIzvijanja As Double
 
         ' Form units are converted to SI: I = 171 cm4 gives 1.71e-6 m4, A = 10.6 cm2 gives 1.06e-3
         ' m2, E = 210 GPa gives 2.1e11 Pa, and 360 MPa gives 3.6e8 Pa. Raspon stays in metres.
@@ -229,6 +229,14 @@ Public Class Podaci
             .KoeficijentZaNapon = System.Convert.ToDouble(TextBoxKoefZaNapon.Text)
             .NaponNaGraniciRazvlacenja = System.Convert.ToDouble(TextBoxNaponNaGraniciRazvlacenja.Text) * 1000000.0
         End With
+        Return ulazniPodaci
+    End Function
+
+    Private Sub Proracun()
+        Dim ulazniPodaci As UlazniPodaci = UlazniPodaciIzObrasca()
+        Dim ProracunOsnovnihVelicina As New Proracun
+        Dim vrednostKriticneSile As Double = 0
+        Dim duzinaIzvijanja As Double
 
         If ButtonProracun.Text = "Ponovi unos" Then
             Dim cg As String
@@ -238,13 +246,13 @@ Public Class Podaci
             ' throws, and the click handler catches it.
             Select Case cg
                 Case "Prosto oslonjen stap"
-                    skicaStuba.PictureBoxSkica.Image = Drawing.Image.FromFile(Application.StartupPath.ToString & "\skice stubova\prosto oslonjen stap.jpg")
+                    skicaStuba.PictureBoxSkica.Image = Drawing.Image.FromFile(Application.StartupPath.ToString & "/skice stubova/prosto oslonjen stap.jpg")
                 Case "Konzolni stap"
-                    skicaStuba.PictureBoxSkica.Image = Drawing.Image.FromFile(Application.StartupPath.ToString & "\skice stubova\konzolni stap.jpg")
+                    skicaStuba.PictureBoxSkica.Image = Drawing.Image.FromFile(Application.StartupPath.ToString & "/skice stubova/konzolni stap.jpg")
                 Case "Jednostrano ukljesten stap"
-                    skicaStuba.PictureBoxSkica.Image = Drawing.Image.FromFile(Application.StartupPath.ToString & "\skice stubova\jednostrano ukljesten stap.jpg")
+                    skicaStuba.PictureBoxSkica.Image = Drawing.Image.FromFile(Application.StartupPath.ToString & "/skice stubova/jednostrano ukljesten stap.jpg")
                 Case "Obostrano ukljesten stap"
-                    skicaStuba.PictureBoxSkica.Image = Drawing.Image.FromFile(Application.StartupPath.ToString & "\skice stubova\obostrano ukljesten stap.jpg")
+                    skicaStuba.PictureBoxSkica.Image = Drawing.Image.FromFile(Application.StartupPath.ToString & "/skice stubova/obostrano ukljesten stap.jpg")
             End Select
 
             With rezultatiProracuna.TextBoxRezultati
@@ -284,6 +292,71 @@ Public Class Podaci
             rezultatiProracuna.TextBoxRezultati.Text = ""
             skicaStuba.PictureBoxSkica.Visible = False
         End If
+    End Sub
+
+    ''' <summary>
+    ''' With "ne" draws on grafikProracuna, scaled to its client area, the Euler curve of the critical
+    ''' stress against slenderness for the entered E, the proportional limit SigmaP with its
+    ''' slenderness lambdaP, and this column's lambda and SigmaK. With "da" it only clears the pane.
+    ''' </summary>
+    Public Sub Grafik(ByVal brisanje As String)
+        ' A pane that is not shown yet has nothing to draw on; making its handle here, before it
+        ' becomes an MDI child, would keep it out of the main window.
+        If Not grafikProracuna.Visible Then Exit Sub
+        Dim g As Graphics = grafikProracuna.CreateGraphics()
+        g.Clear(grafikProracuna.BackColor)
+
+        If brisanje = "ne" Then
+            Dim ProracunOsnovnihVelicina As New Proracun
+            Dim margina As Integer = 40
+            Dim dno As Integer = grafikProracuna.ClientSize.Height - margina
+            Dim isprekidana As New Pen(Color.Gray)
+            isprekidana.DashStyle = System.Drawing.Drawing2D.DashStyle.Dash
+
+            With UlazniPodaciIzObrasca()
+                Dim vitkost As Double = ProracunOsnovnihVelicina.ProracunVitkosti(.MomentInercije, .KoeficijentDuzineIzvijanja, .Raspon, .PovrsinaPreseka)
+                Dim naponK As Double = ProracunOsnovnihVelicina.ProracunKriticnogNapona(.ModulElasticnosti, .MomentInercije, .KoeficijentDuzineIzvijanja, .Raspon, .PovrsinaPreseka) / 1000000.0
+                Dim vitkostP As Double = ProracunOsnovnihVelicina.ProracunVitkosti(.ModulElasticnosti, .KoeficijentZaNapon, .NaponNaGraniciRazvlacenja)
+                Dim naponP As Double = ProracunOsnovnihVelicina.ProracunNaponaNaGraniciProporcionalnosti(.KoeficijentZaNapon, .NaponNaGraniciRazvlacenja) / 1000000.0
+
+                ' Both axes reach a quarter past the largest value marked, in pixels per unit.
+                Dim razmeraX As Double = (grafikProracuna.ClientSize.Width - 2 * margina) / (1.25 * Math.Max(vitkost, vitkostP))
+                Dim razmeraY As Double = (dno - margina) / (1.25 * Math.Max(naponK, naponP))
+
+                g.DrawLine(Pens.Black, margina, dno, grafikProracuna.ClientSize.Width - margina, dno)
+                g.DrawLine(Pens.Black, margina, dno, margina, margina)
+                g.DrawString("lambda", grafikProracuna.Font, Brushes.Black, grafikProracuna.ClientSize.Width - 2 * margina, dno + 5)
+                g.DrawString("SigmaK [MPa]", grafikProracuna.Font, Brushes.Black, margina, margina - 20)
+
+                ' The Euler curve pi^2*E/lambda^2 is the critical stress of a bar with i = 1 and
+                ' buckling length lambda, drawn one pixel at a time where it fits below the top.
+                Dim kriva As New List(Of PointF)
+                For x As Integer = 1 To grafikProracuna.ClientSize.Width - 2 * margina
+                    Dim napon As Double = ProracunOsnovnihVelicina.ProracunKriticnogNapona(.ModulElasticnosti, 1, 1, x / razmeraX, 1) / 1000000.0
+                    If napon * razmeraY <= dno - margina Then
+                        kriva.Add(New PointF(margina + x, dno - napon * razmeraY))
+                    End If
+                Next
+                If kriva.Count > 1 Then
+                    g.DrawLines(Pens.Blue, kriva.ToArray())
+                End If
+
+                ' Pixel positions of SigmaP, lambdaP and this column's point.
+                Dim yP As Single = CSng(dno - naponP * razmeraY)
+                Dim xP As Single = CSng(margina + vitkostP * razmeraX)
+                Dim xK As Single = CSng(margina + vitkost * razmeraX)
+                Dim yK As Single = CSng(dno - naponK * razmeraY)
+                g.DrawLine(isprekidana, margina, yP, grafikProracuna.ClientSize.Width - margina, yP)
+                g.DrawString("SigmaP = " & naponP.ToString("0.0") & " [MPa]", grafikProracuna.Font, Brushes.Gray, margina + 5, yP - 15)
+                g.DrawLine(isprekidana, xP, dno, xP, margina)
+                g.DrawString("lambdaP = " & vitkostP.ToString("0.0"), grafikProracuna.Font, Brushes.Gray, xP + 5, margina)
+
+                g.FillEllipse(Brushes.Red, xK - 4, yK - 4, 8, 8)
+                g.DrawString("lambda = " & vitkost.ToString("0.0") & ", SigmaK = " & naponK.ToString("0.0") & " [MPa]", grafikProracuna.Font, Brushes.Red, margina + 120, margina - 20)
+            End With
+            isprekidana.Dispose()
+        End If
+        g.Dispose()
     End Sub
 #End Region
 

@@ -7,6 +7,20 @@ Public Interface IProracun
     Function ProracunNaponaNaGraniciProporcionalnosti(ByVal koefZaNapon As Double, ByVal naponNaGraniciRazvlacenja As Double) As Double
 End Interface
 
+''' <summary>
+''' Base of the calculation classes: each formula of IProracun is left to the class that inherits it.
+''' </summary>
+Public MustInherit Class AProracun
+    Implements IProracun
+
+    Public MustOverride Function ProracunKriticneSile(ByVal E As Double, ByVal I As Double, ByVal beta As Double, ByVal L As Double) As Double Implements IProracun.ProracunKriticneSile
+    Public MustOverride Function ProracunKriticnogNapona(ByVal E As Double, ByVal I As Double, ByVal beta As Double, ByVal L As Double, ByVal A As Double) As Double Implements IProracun.ProracunKriticnogNapona
+    Public MustOverride Function ProracunPoluprecnikaInercije(ByVal I As Double, ByVal A As Double) As Double Implements IProracun.ProracunPoluprecnikaInercije
+    Public MustOverride Function ProracunVitkosti(ByVal I As Double, ByVal beta As Double, ByVal L As Double, ByVal A As Double) As Double Implements IProracun.ProracunVitkosti
+    Public MustOverride Function ProracunVitkosti(ByVal E As Double, ByVal koefZaNapon As Double, ByVal naponNaGraniciRazvlacenja As Double) As Double Implements IProracun.ProracunVitkosti
+    Public MustOverride Function ProracunNaponaNaGraniciProporcionalnosti(ByVal koefZaNapon As Double, ByVal naponNaGraniciRazvlacenja As Double) As Double Implements IProracun.ProracunNaponaNaGraniciProporcionalnosti
+End Class
+
 Public Class Proracun
     Inherits AProracun
 

@@ -20,6 +20,22 @@ Public Interface IUlazniPodaci
 End Interface
 
 ''' <summary>
+''' Base of the input classes: the storage of each IUlazniPodaci value is left to the class that
+''' inherits it.
+''' </summary>
+Public MustInherit Class AUlazniPodaci
+    Implements IUlazniPodaci
+
+    Public MustOverride Property Raspon() As Double Implements IUlazniPodaci.Raspon
+    Public MustOverride Property MomentInercije() As Double Implements IUlazniPodaci.MomentInercije
+    Public MustOverride Property PovrsinaPreseka() As Double Implements IUlazniPodaci.PovrsinaPreseka
+    Public MustOverride Property ModulElasticnosti() As Double Implements IUlazniPodaci.ModulElasticnosti
+    Public MustOverride Property KoeficijentDuzineIzvijanja() As Double Implements IUlazniPodaci.KoeficijentDuzineIzvijanja
+    Public MustOverride Property KoeficijentZaNapon() As Double Implements IUlazniPodaci.KoeficijentZaNapon
+    Public MustOverride Property NaponNaGraniciRazvlacenja() As Double Implements IUlazniPodaci.NaponNaGraniciRazvlacenja
+End Class
+
+''' <summary>
 ''' Plain storage. Setters accept any value, including zero or negative, without checks.
 ''' </summary>
 Public Class UlazniPodaci
