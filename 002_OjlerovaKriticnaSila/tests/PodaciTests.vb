@@ -7,7 +7,7 @@ Public Class PodaciTests
 
     <Fact>
     Public Sub TipStapa_PostavljaBetu()
-        With podaciZaProracun
+        With New Podaci
             .RadioButtonKonzolniStap.Checked = True
             Assert.Equal("2", .TextBoxBeta.Text)
             .RadioButtonJednostranoUkljestenStap.Checked = True
