@@ -864,6 +864,12 @@ namespace SDOF
 	
   //*********************************************************************************
  
+  [STAThread]
+  static void Main()
+  {
+    Application.Run(new GlavniProzor());
+  }
+
   static GlavniProzor()
   {
     // The panes are created once in the static constructor, before any GlavniProzor exists, so

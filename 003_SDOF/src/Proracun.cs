@@ -102,12 +102,13 @@ namespace SDOF {
             if (brojilac == 0) {
                 fi = Math.PI / 2;
             } else {
-                fi = Math.Atan((omega * pocetnoPomeranje) / brojilac);
+                fi = Math.Atan((omegaD * pocetnoPomeranje) / brojilac);
             }
             mirt = omega * pocetnoPomeranje;
 
             // C1 and C2 are computed for every regime. Below critical damping, sqrt(n^2 - 1) is
-            // NaN, but these values are read only in the other branches.
+            // NaN, and at critical damping it is 0, but these values are read only in the
+            // overdamped branch.
             brojilac = (Math.Sqrt(Math.Pow(n, 2) - 1) + n) * mirt + pocetnaBrzina;
             imenilac = Math.Sqrt(Math.Pow(n, 2) - 1) * (omega * 2);
             double C2 = brojilac / imenilac;
@@ -120,7 +121,7 @@ namespace SDOF {
                 xt = Math.Sin(vreme * omegaD + fi) * eMirt;
             }
             if (n1 == omega) {
-                xt = Math.Exp(-(n1 * vreme)) * (C1 * vreme + C2);
+                xt = Math.Exp(-(n1 * vreme)) * ((n1 * pocetnoPomeranje + pocetnaBrzina) * vreme + pocetnoPomeranje);
             }
             if (n1 > omega) {
                 double C3 = Math.Exp(-((Math.Sqrt(Math.Pow(n, 2) - 1) + n) * omega * vreme)) * C1;
