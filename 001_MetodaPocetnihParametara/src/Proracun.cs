@@ -2,20 +2,6 @@ using System;
 namespace MetodaPocetnihParametara
 {
 	/// <summary>
-	/// definije tipove metode računanja veličina
-	/// </summary>
-	public interface IProracun{
-		double RacunajVa(string ko, double L, double Ma, double Mb, double p);
-		double RacunajVb(string ko, double L, double Ma, double Mb, double p);
-		double RacunajK(double S, double E, double I);
-		double RacunajFiNula(string ko, double k, double L, double Ma, double Mb, double E, double I, double p);
-		double RacunajUgib(string ko, double x, double fiNula, double k, double Ma, double Rv, double p, double S);
-		double RacunajNagib(string ko, double x, double fiNula, double k, double Ma, double Rv, double p, double S);
-		double RacunajMomentSavijanja(string ko, double x, double fiNula, double k, double Ma, double E, double I, double Va, double p);
-		double RacunajPoprecnuSilu(string ko, double x, double Va, double p);
-	}
-
-	/// <summary>
 	/// omogućava nasleđivanje svim klasama koje ga nasleduju (na njih se projorata metoda definisana u klasi)
 	/// In an abstract class, you can mark some methods as abstract, which means "I won't implement this, but I insist that concrete descendants do."
 	/// </summary>
