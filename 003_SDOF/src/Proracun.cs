@@ -97,12 +97,12 @@ namespace SDOF {
 
             double A = AmplitudaProlaznogOdgovora(omega, omegaD, masa, prigusenje, pocetnoPomeranje, pocetnaBrzina);
             brojilac = n1 * pocetnoPomeranje + pocetnaBrzina;
-            // With a zero denominator the arctangent would divide by zero, so the limiting angle
-            // of pi/2 is used instead.
+            // With a zero denominator the angle is the limiting pi/2, with the sign of the
+            // initial displacement.
             if (brojilac == 0) {
-                fi = Math.PI / 2;
+                fi = Math.PI / 2 * Math.Sign(pocetnoPomeranje);
             } else {
-                fi = Math.Atan((omegaD * pocetnoPomeranje) / brojilac);
+                fi = Math.Atan2(omegaD * pocetnoPomeranje, brojilac);
             }
             mirt = omega * pocetnoPomeranje;
 
@@ -138,12 +138,12 @@ namespace SDOF {
             double DK = DinamickiKoeficijent(omega, masa, frekvencijaPrinudneSile, prigusenje) * (amplitudaSile / krutost);
             mf3 = frekvencijaPrinudneSile / omega;
             // At resonance the phase tangent has a zero denominator, so the lag is set to pi/2
-            // directly.
+            // directly. Above resonance the lag lies between pi/2 and pi.
             if (1 - Math.Pow(mf3, 2) == 0)
                 faza = Math.PI / 2;
             else {
-                a = prigusenje / (masa * 2 * omega) * (mf3 * 2) / (1 - Math.Pow(mf3, 2));
-                faza = Math.Atan(a);
+                a = prigusenje / (masa * 2 * omega) * (mf3 * 2);
+                faza = Math.Atan2(a, 1 - Math.Pow(mf3, 2));
             }
             return Math.Sin(vreme * frekvencijaPrinudneSile - faza) * DK;
         }

@@ -28,6 +28,11 @@ public class ProracunTests
         // c = 8: x = e^(-t) (0.01 cos(wD t) + (0.05 + 0.01) / wD sin(wD t)), wD = sqrt(99).
         Assert.Equal(0.01, Prolazni(0, 8, 0.01, 0.05), 9);
         Assert.Equal(-0.0066206376, Prolazni(0.3, 8, 0.01, 0.05), 9);
+        // A velocity against the displacement, and one that cancels n * y0, keep the start at y0.
+        Assert.Equal(0.01, Prolazni(0, 8, 0.01, -0.5), 9);
+        Assert.Equal(-0.0130084982, Prolazni(0.3, 8, 0.01, -0.5), 9);
+        Assert.Equal(-0.01, Prolazni(0, 8, -0.01, 0.01), 9);
+        Assert.Equal(0.0073174951, Prolazni(0.3, 8, -0.01, 0.01), 9);
     }
 
     [Fact]
@@ -64,5 +69,9 @@ public class ProracunTests
         Assert.Equal(0.0330409300, Proracun.AmplitudaUstaljenogOdgovora(10, 4, 5, 8, 10, 400), 9);
         Assert.Equal(-0.0326445164, Proracun.UstaljeniOdgovor(1, 10, 4, 5, 10, 400, 8), 9);
         Assert.Equal(0, Proracun.UstaljeniOdgovor(1, 10, 4, 0, 10, 400, 8));
+        // Above resonance (p = 20) the lag lies between pi/2 and pi; with no damping it is pi,
+        // so y = 10/400 / (1 - 4) * sin(20 t).
+        Assert.Equal(-0.0070122582, Proracun.UstaljeniOdgovor(0.05, 10, 4, 20, 10, 400, 0), 9);
+        Assert.Equal(-0.0074796230, Proracun.UstaljeniOdgovor(0.05, 10, 4, 20, 10, 400, 8), 9);
     }
 }
