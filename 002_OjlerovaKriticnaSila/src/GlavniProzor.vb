@@ -135,9 +135,9 @@ Public Class GlavniProzor
             End Select
             SaveFileDialog1.FileName = "Rezultati proracuna"
             If SaveFileDialog1.ShowDialog = DialogResult.OK Then
-                Dim SW As New System.IO.StreamWriter(SaveFileDialog1.FileName)
+                Using SW As New System.IO.StreamWriter(SaveFileDialog1.FileName)
                 SW.WriteLine(rezultatiProracuna.TextBoxRezultati.Text)
-                SW.Close()
+                End Using
             End If
 
         Catch ex As Exception
@@ -249,7 +249,7 @@ Public Class GlavniProzor
         ' With no current file path, this goes through Save As so the user picks a location.
         If putanja <> "" Then
             Try
-                Dim SW As New System.IO.StreamWriter(putanja)
+                Using SW As New System.IO.StreamWriter(putanja)
                 SW.WriteLine(podaciZaProracun.TextBoxI.Text)
                 SW.WriteLine(podaciZaProracun.TextBoxA.Text)
                 SW.WriteLine(podaciZaProracun.TextBoxE.Text)
@@ -272,7 +272,7 @@ Public Class GlavniProzor
                     SW.WriteLine("4")
                 End If
 
-                SW.Close()
+                End Using
                 Me.Text = putanja
             Catch ex As Exception
                 putanja = Privremena_putanja
@@ -296,7 +296,7 @@ Public Class GlavniProzor
             SaveFileDialog1.FileName = "Kriticna sila"
             If SaveFileDialog1.ShowDialog = DialogResult.OK Then
                 putanja = SaveFileDialog1.FileName
-                Dim SW As New System.IO.StreamWriter(putanja)
+                Using SW As New System.IO.StreamWriter(putanja)
                 SW.WriteLine(podaciZaProracun.TextBoxI.Text)
                 SW.WriteLine(podaciZaProracun.TextBoxA.Text)
                 SW.WriteLine(podaciZaProracun.TextBoxE.Text)
@@ -316,7 +316,7 @@ Public Class GlavniProzor
                 If podaciZaProracun.RadioButtonObostranoUkljestenStap.Checked = True Then
                     SW.WriteLine("4")
                 End If
-                SW.Close()
+                End Using
                 Me.Text = putanja
             End If
 

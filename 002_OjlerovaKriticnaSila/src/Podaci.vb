@@ -243,7 +243,11 @@ Public Class Podaci
             skicaStuba.PictureBoxSkica.Visible = True
             cg = tipKonturnihUslova
             ' Sketches load from the "skice stubova" folder beside the executable. A missing file
-            ' throws, and the click handler catches it.
+            ' throws, and the click handler catches it. The previous sketch is released first.
+            If skicaStuba.PictureBoxSkica.Image IsNot Nothing Then
+                skicaStuba.PictureBoxSkica.Image.Dispose()
+                skicaStuba.PictureBoxSkica.Image = Nothing
+            End If
             Select Case cg
                 Case "Prosto oslonjen stap"
                     skicaStuba.PictureBoxSkica.Image = Drawing.Image.FromFile(Application.StartupPath.ToString & "/skice stubova/prosto oslonjen stap.jpg")

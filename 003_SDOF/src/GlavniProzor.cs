@@ -142,10 +142,10 @@ namespace SDOF
 		    {
 			// Any exception from the dialog or the writer ends up in the catch block, which shows
 			// the full exception text.
-			StreamWriter streamWriter1 =new StreamWriter(saveFileDialog1.FileName);
+			using (StreamWriter streamWriter1 =new StreamWriter(saveFileDialog1.FileName)) {
 			streamWriter1.WriteLine(rezultati.textBoxRezultati.Text);
 			streamWriter1.Flush();
-			streamWriter1.Close();
+			}
 		   }
 
 	}
@@ -654,7 +654,7 @@ namespace SDOF
 	    {
 		try 
 		{
-		    streamWriter1 =new StreamWriter(putanja);
+		    using (streamWriter1 =new StreamWriter(putanja)) {
 
                 streamWriter1.WriteLine(podaci.K);
                 streamWriter1.WriteLine(podaci.M);
@@ -668,7 +668,7 @@ namespace SDOF
 		    streamWriter1.WriteLine(podaci.ProizvoljnoVreme);
 
 		    streamWriter1.Flush();
-		    streamWriter1.Close();
+		    }
 		    Text=putanja;
 		}
 		catch (Exception ex)
@@ -711,7 +711,7 @@ namespace SDOF
 		    // The new path is adopted before writing and rolled back in the catch block if the
 		    // write throws.
 		    putanja=putanja1;
-		    streamWriter1 =new StreamWriter(putanja1);
+		    using (streamWriter1 =new StreamWriter(putanja1)) {
 
                 streamWriter1.WriteLine(podaci.K);
                 streamWriter1.WriteLine(podaci.M);
@@ -725,7 +725,7 @@ namespace SDOF
 		    streamWriter1.WriteLine(podaci.ProizvoljnoVreme);
 
                 streamWriter1.Flush();
-                streamWriter1.Close();
+                }
 	          Text=putanja;
 		}
 	}
