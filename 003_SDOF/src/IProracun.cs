@@ -14,7 +14,7 @@ namespace SDOF
         double Frekvencija(double periodOscilovanja);
         double TehnickaFrekvencija(double periodOscilovanja);
         double DinamickiKoeficijent(double omega, double masa, double frekvencijaPrinudneSile, double prigusenje);
-        double AmplitudaUstaljenogOdgovoraAmplitudaUstaljenogOdgovora(double omega, double masa, double frekvencijaPrinudneSile, double prigusenje, double amplitudaSile, double krutost);
+        double AmplitudaUstaljenogOdgovora(double omega, double masa, double frekvencijaPrinudneSile, double prigusenje, double amplitudaSile, double krutost);
         double ProlazniOdgovor(double vreme, double omega, double omegaD, double masa, double prigusenje, double pocetnoPomeranje, double pocetnaBrzina);
         double UstaljeniOdgovor(double vreme, double omega, double masa, double frekvencijaPrinudneSile, double amplitudaSile, double krutost, double prigusenje);
     }

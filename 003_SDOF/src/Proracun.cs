@@ -134,24 +134,23 @@ namespace SDOF {
             if (frekvencijaPrinudneSile == 0 || amplitudaSile == 0)
                 return 0;
 
-            double mf3, deljenik, faza, a;
-            double DK = DinamickiKoeficijent(omega, masa, frekvencijaPrinudneSile, prigusenje) * (amplitudaSile / krutost);
-            mf3 = frekvencijaPrinudneSile / omega;
+            double odnosFrekvencija, faza, a;
+            double amplituda = DinamickiKoeficijent(omega, masa, frekvencijaPrinudneSile, prigusenje) * (amplitudaSile / krutost);
+            odnosFrekvencija = frekvencijaPrinudneSile / omega;
             // At resonance the phase tangent has a zero denominator, so the lag is set to pi/2
             // directly. Above resonance the lag lies between pi/2 and pi.
-            if (1 - Math.Pow(mf3, 2) == 0)
+            if (1 - Math.Pow(odnosFrekvencija, 2) == 0)
                 faza = Math.PI / 2;
             else {
-                a = prigusenje / (masa * 2 * omega) * (mf3 * 2);
-                faza = Math.Atan2(a, 1 - Math.Pow(mf3, 2));
+                a = prigusenje / (masa * 2 * omega) * (odnosFrekvencija * 2);
+                faza = Math.Atan2(a, 1 - Math.Pow(odnosFrekvencija, 2));
             }
-            return Math.Sin(vreme * frekvencijaPrinudneSile - faza) * DK;
+            return Math.Sin(vreme * frekvencijaPrinudneSile - faza) * amplituda;
         }
 
         #region DISPOSE
-        [System.Runtime.ExceptionServices.HandleProcessCorruptedStateExceptions()]
-        protected override void Dispose([System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.U1)] bool e) {
-            if (e) {
+        protected override void Dispose(bool disposing) {
+            if (disposing) {
                 // The return skips the base.Dispose(false) call below, and the finally block still
                 // runs base.Dispose(true).
                 try {
