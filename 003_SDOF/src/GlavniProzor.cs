@@ -23,7 +23,7 @@ namespace SDOF
       private SaveFileDialog saveFileDialog1;
       private MenuStrip menuStrip1;
       private ToolStripMenuItem programToolStripMenuItem;
-      private ToolStripMenuItem ojlerovaKritisnaSilaToolStripMenuItem;
+      private ToolStripMenuItem ojlerovaKriticnaSilaToolStripMenuItem;
       private ToolStripMenuItem metodaPocetnihParametaraToolStripMenuItem1;
       private ToolStripMenuItem datotekaToolStripMenuItem;
       private ToolStripMenuItem otvoriToolStripMenuItem;
@@ -70,7 +70,7 @@ namespace SDOF
   private void PodesiProzore()
   //*************************
    {
-	int VisinaEkrana;
+	int VisinaMenija;
 	Size VelicinaProzora;
 	Point PozicijaProzora;
 
@@ -78,19 +78,19 @@ namespace SDOF
 	// tiled layout never survives; it only matters for any other MDI child.
 	LayoutMdi(MdiLayout.TileHorizontal);
 
-	VisinaEkrana=this.menuStrip1.Height;
-	// The data pane keeps a fixed 397 x 456 size, the same values held in sirina and visina, which
-	// the other two panes are measured against.
-	VelicinaProzora =new Size(397,456);
+	VisinaMenija=this.menuStrip1.Height;
+	// The data pane keeps the fixed size sirina x visina, which the other two panes are measured
+	// against.
+	VelicinaProzora =new Size(sirina,visina);
 	podaci.Width=VelicinaProzora.Width;
 	podaci.Height=VelicinaProzora.Height;
 	//--------------------------------------------
-	VelicinaProzora =new Size(397,this.ClientRectangle.Height-visina-korekcija-VisinaEkrana);
+	VelicinaProzora =new Size(sirina,this.ClientRectangle.Height-visina-korekcija-VisinaMenija);
 	rezultati.Width=VelicinaProzora.Width;
 	rezultati.Height=VelicinaProzora.Height;
 	//--------------------------------------------
 	VelicinaProzora =new Size(this.ClientRectangle.Width-sirina-korekcija,
-		                         this.ClientRectangle.Height-VisinaEkrana-korekcija);
+		                         this.ClientRectangle.Height-VisinaMenija-korekcija);
 	grafik.Width=VelicinaProzora.Width;
 	grafik.Height=VelicinaProzora.Height;
 	//--------------------------------------------
@@ -205,7 +205,7 @@ namespace SDOF
 	this.toolStripMenuItem1 = new System.Windows.Forms.ToolStripSeparator();
 	this.izlazToolStripMenuItem1 = new System.Windows.Forms.ToolStripMenuItem();
 	this.programToolStripMenuItem = new System.Windows.Forms.ToolStripMenuItem();
-	this.ojlerovaKritisnaSilaToolStripMenuItem = new System.Windows.Forms.ToolStripMenuItem();
+	this.ojlerovaKriticnaSilaToolStripMenuItem = new System.Windows.Forms.ToolStripMenuItem();
 	this.metodaPocetnihParametaraToolStripMenuItem1 = new System.Windows.Forms.ToolStripMenuItem();
 	this.pomocToolStripMenuItem1 = new System.Windows.Forms.ToolStripMenuItem();
 	this.oProgramuToolStripMenuItem1 = new System.Windows.Forms.ToolStripMenuItem();
@@ -404,18 +404,18 @@ namespace SDOF
 	// programToolStripMenuItem
 	// 
 	this.programToolStripMenuItem.DropDownItems.AddRange(new System.Windows.Forms.ToolStripItem[] {
-            this.ojlerovaKritisnaSilaToolStripMenuItem,
+            this.ojlerovaKriticnaSilaToolStripMenuItem,
             this.metodaPocetnihParametaraToolStripMenuItem1});
 	this.programToolStripMenuItem.Name = "programToolStripMenuItem";
 	this.programToolStripMenuItem.Size = new System.Drawing.Size(65, 20);
 	this.programToolStripMenuItem.Text = "Program";
 	// 
-	// ojlerovaKritisnaSilaToolStripMenuItem
+	// ojlerovaKriticnaSilaToolStripMenuItem
 	// 
-	this.ojlerovaKritisnaSilaToolStripMenuItem.Name = "ojlerovaKritisnaSilaToolStripMenuItem";
-	this.ojlerovaKritisnaSilaToolStripMenuItem.Size = new System.Drawing.Size(228, 22);
-	this.ojlerovaKritisnaSilaToolStripMenuItem.Text = "Ojlerova kriticna sila";
-	this.ojlerovaKritisnaSilaToolStripMenuItem.Click += new System.EventHandler(this.ojlerovaKritisnaSilaToolStripMenuItem_Click);
+	this.ojlerovaKriticnaSilaToolStripMenuItem.Name = "ojlerovaKriticnaSilaToolStripMenuItem";
+	this.ojlerovaKriticnaSilaToolStripMenuItem.Size = new System.Drawing.Size(228, 22);
+	this.ojlerovaKriticnaSilaToolStripMenuItem.Text = "Ojlerova kriticna sila";
+	this.ojlerovaKriticnaSilaToolStripMenuItem.Click += new System.EventHandler(this.ojlerovaKriticnaSilaToolStripMenuItem_Click);
 	// 
 	// metodaPocetnihParametaraToolStripMenuItem1
 	// 
@@ -527,7 +527,7 @@ namespace SDOF
   //*********************************************************************************
 
 
-  private void ojlerovaKritisnaSilaToolStripMenuItem_Click(object sender, System.EventArgs e)
+  private void ojlerovaKriticnaSilaToolStripMenuItem_Click(object sender, System.EventArgs e)
   //*****************************************************************************************
     {
 	string putanjaExeFajla;
@@ -547,14 +547,13 @@ namespace SDOF
     {
 	    MessageBox.Show(Convert.ToString(ex),"Izvestaj!");
     }
-  } //kraj ojlerovaKritisnaSilaToolStripMenuItem_Click
+  } //kraj ojlerovaKriticnaSilaToolStripMenuItem_Click
 
 
   private void metodaPocetnihParametaraToolStripMenuItem1_Click(object sender, System.EventArgs e)
   //************************************************************************************************
     {
 	string putanjaExeFajla;
-	Exception Erorr=null;
 
 	try
 	{
@@ -572,8 +571,7 @@ namespace SDOF
 	}
 	catch (Exception ex)
 	{
-	   Erorr=ex;
-	   MessageBox.Show(Convert.ToString(Erorr),"Izvestaj!");
+	   MessageBox.Show(Convert.ToString(ex),"Izvestaj!");
 	}	
 	
   } //kraj metodaPocetnihParametaraToolStripMenuItem1_Click
@@ -584,7 +582,6 @@ namespace SDOF
       {
 	string ispis;
 	StreamReader streamReader1=null;
-	Exception Erorr=null;
 	string pomPutanja;
 
         // When the button caption reads "Ponovni unos", the button is pressed first. The export
@@ -601,11 +598,10 @@ namespace SDOF
 	openFileDialog1.Filter="(*.sdof)|*.sdof";
        if (openFileDialog1.ShowDialog() == DialogResult.OK)
 	 {
-                string putanja1=openFileDialog1.FileName;
 	          // The path is assigned before reading, so any exception in the reads below is undone
 	          // in the catch block.
-	          putanja=putanja1;
-	          streamReader1 =new StreamReader(putanja1);
+	          putanja=openFileDialog1.FileName;
+	          streamReader1 =new StreamReader(putanja);
 
                 // An input file is exactly ten lines in this fixed order. Both save handlers write
                 // the same order, so reordering or adding a field must change all three together.
@@ -625,14 +621,13 @@ namespace SDOF
 	}
 	catch (Exception ex)
 	{
-		Erorr =ex;
 		// The chart pane is shown again before the error message is displayed.
 		grafik.Show();
 
 		putanja=pomPutanja;
 		Text=pomPutanja;
 		ispis="FAJL KOJI NE ODGOVARA!!!\r\n\r\n";
-		ispis=ispis+System.Convert.ToString(Erorr);
+		ispis=ispis+System.Convert.ToString(ex);
 		MessageBox.Show(ispis,"Greska pri ucitavanju podataka iz fajl!!!");
 	}
   } //kraj otvoriToolStripMenuItem1_Click
@@ -642,8 +637,6 @@ namespace SDOF
   //**************************************************************************
   {
 	string ispis;
-	StreamWriter streamWriter1=null;
-	Exception Erorr=null;
 	string pomPutanja;
 
 	pomPutanja=putanja;
@@ -654,7 +647,7 @@ namespace SDOF
 	    {
 		try 
 		{
-		    using (streamWriter1 =new StreamWriter(putanja)) {
+		    using (StreamWriter streamWriter1 =new StreamWriter(putanja)) {
 
                 streamWriter1.WriteLine(podaci.K);
                 streamWriter1.WriteLine(podaci.M);
@@ -673,14 +666,13 @@ namespace SDOF
 		}
 		catch (Exception ex)
 		{
-		    Erorr=ex;
 		    // On a failed write, the path and title are restored to the values they had before the
 		    // attempt.
 		    putanja=pomPutanja;
 		    Text=pomPutanja;
 
                 	ispis="U FAJL NISU SNIMLJENI PODACI KOREKTNO!!!\r\n\r\n";
-		    ispis=ispis+System.Convert.ToString(Erorr);
+		    ispis=ispis+System.Convert.ToString(ex);
 		    MessageBox.Show(ispis,"Greska pri snimanju podataka u fajl!!!");
 		}
 	    }
@@ -695,8 +687,6 @@ namespace SDOF
   //**************************************************************************
   {
 	string ispis;
-	StreamWriter streamWriter1=null;
-	Exception Erorr=null;
 	string pomPutanja;
 	
 	pomPutanja=putanja;
@@ -707,11 +697,10 @@ namespace SDOF
 
 		if (saveFileDialog1.ShowDialog() == DialogResult.OK) 
 		{
-		    string putanja1=saveFileDialog1.FileName;
 		    // The new path is adopted before writing and rolled back in the catch block if the
 		    // write throws.
-		    putanja=putanja1;
-		    using (streamWriter1 =new StreamWriter(putanja1)) {
+		    putanja=saveFileDialog1.FileName;
+		    using (StreamWriter streamWriter1 =new StreamWriter(putanja)) {
 
                 streamWriter1.WriteLine(podaci.K);
                 streamWriter1.WriteLine(podaci.M);
@@ -731,12 +720,11 @@ namespace SDOF
 	}
 	catch (Exception ex)
 	{
-		Erorr=ex;
 		putanja=pomPutanja;
 		Text=pomPutanja;
 
             	ispis="U FAJL NISU SNIMLJENI PODACI KOREKTNO!!!\r\n\r\n";
-		ispis=ispis+System.Convert.ToString(Erorr);
+		ispis=ispis+System.Convert.ToString(ex);
 		MessageBox.Show(ispis,"Greska pri snimanju podataka u fajl!!!");
 	}
    }  //kraj snimiKaoToolStripMenuItem1_Click
