@@ -71,21 +71,21 @@ Public Class GlavniProzor
 
         Dim rastojanje As Integer = 0
 
-        Dim visinaMenia As Integer = Convert.ToInt32(glavniMeni.Height)
+        Dim visinaMenia As Integer = glavniMeni.Height
 
         ' The right column's width is whatever the client area leaves after the fixed input
         ' window, less korekcija. For example, a client width of 1000 gives 1000 - 0 - 355 - 5 =
         ' 640.
-        prozor2Sirina = Convert.ToInt32(Me.ClientRectangle.Size.Width - rastojanje - sirina) - korekcija
+        prozor2Sirina = Me.ClientRectangle.Size.Width - rastojanje - sirina - korekcija
         ' MDI child locations are measured below the menu strip, so the menu height is taken off.
         ' For example, a client height of 800 with a 24 px menu gives 800 - 24 - 385 - 5 = 386.
-        prozor2Visina = Convert.ToInt32(Me.ClientRectangle.Size.Height - visinaMenia - visina) - korekcija
+        prozor2Visina = Me.ClientRectangle.Size.Height - visinaMenia - visina - korekcija
 
-        prozor3Sirina = Convert.ToInt32(Me.ClientRectangle.Size.Width - rastojanje - sirina) - korekcija
-        prozor3Visina = Convert.ToInt32(visina)
+        prozor3Sirina = Me.ClientRectangle.Size.Width - rastojanje - sirina - korekcija
+        prozor3Visina = visina
 
-        prozor4Sirina = Convert.ToInt32(sirina)
-        prozor4Visina = Convert.ToInt32(Me.ClientRectangle.Size.Height - visinaMenia - visina) - korekcija
+        prozor4Sirina = sirina
+        prozor4Visina = Me.ClientRectangle.Size.Height - visinaMenia - visina - korekcija
 
         ' This is a 2x2 grid. Input sits top-left at a fixed size, chart top-right, sketch
         ' bottom-left and results bottom-right. The bottom row starts at y = visina and the right

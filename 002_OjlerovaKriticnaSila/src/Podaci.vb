@@ -235,28 +235,26 @@ Public Class Podaci
     Private Sub Proracun()
         Dim ulazniPodaci As UlazniPodaci = UlazniPodaciIzObrasca()
         Dim ProracunOsnovnihVelicina As New Proracun
-        Dim vrednostKriticneSile As Double = 0
+        Dim rezultat As Double = 0
         Dim duzinaIzvijanja As Double
 
         If ButtonProracun.Text = "Ponovi unos" Then
-            Dim cg As String
             skicaStuba.PictureBoxSkica.Visible = True
-            cg = tipKonturnihUslova
             ' Sketches load from the "skice stubova" folder beside the executable. A missing file
             ' throws, and the click handler catches it. The previous sketch is released first.
             If skicaStuba.PictureBoxSkica.Image IsNot Nothing Then
                 skicaStuba.PictureBoxSkica.Image.Dispose()
                 skicaStuba.PictureBoxSkica.Image = Nothing
             End If
-            Select Case cg
+            Select Case tipKonturnihUslova
                 Case "Prosto oslonjen stap"
-                    skicaStuba.PictureBoxSkica.Image = Drawing.Image.FromFile(Application.StartupPath.ToString & "/skice stubova/prosto oslonjen stap.jpg")
+                    skicaStuba.PictureBoxSkica.Image = Drawing.Image.FromFile(Application.StartupPath & "/skice stubova/prosto oslonjen stap.jpg")
                 Case "Konzolni stap"
-                    skicaStuba.PictureBoxSkica.Image = Drawing.Image.FromFile(Application.StartupPath.ToString & "/skice stubova/konzolni stap.jpg")
+                    skicaStuba.PictureBoxSkica.Image = Drawing.Image.FromFile(Application.StartupPath & "/skice stubova/konzolni stap.jpg")
                 Case "Jednostrano ukljesten stap"
-                    skicaStuba.PictureBoxSkica.Image = Drawing.Image.FromFile(Application.StartupPath.ToString & "/skice stubova/jednostrano ukljesten stap.jpg")
+                    skicaStuba.PictureBoxSkica.Image = Drawing.Image.FromFile(Application.StartupPath & "/skice stubova/jednostrano ukljesten stap.jpg")
                 Case "Obostrano ukljesten stap"
-                    skicaStuba.PictureBoxSkica.Image = Drawing.Image.FromFile(Application.StartupPath.ToString & "/skice stubova/obostrano ukljesten stap.jpg")
+                    skicaStuba.PictureBoxSkica.Image = Drawing.Image.FromFile(Application.StartupPath & "/skice stubova/obostrano ukljesten stap.jpg")
             End Select
 
             With rezultatiProracuna.TextBoxRezultati
@@ -274,22 +272,22 @@ Public Class Podaci
                 .Text &= "Koeficijent za proracun napona na granici proporcionalnosti: " & ulazniPodaci.KoeficijentZaNapon.ToString & vbCrLf
                 .Text &= "Napon na granici razvlacenja: SigmaV = " & (ulazniPodaci.NaponNaGraniciRazvlacenja / 1000000.0).ToString & " [MPa]" & vbCrLf & vbCrLf & vbCrLf
                 .Text &= "REZULTATI PRORACUNA" & vbCrLf & vbCrLf
-                ' vrednostKriticneSile is reused for every result, so each value must be appended
+                ' rezultat is reused for every result, so each value must be appended
                 ' before the next call overwrites it. Dividing by 1000 gives the kN shown.
-                vrednostKriticneSile = ProracunOsnovnihVelicina.ProracunKriticneSile(ulazniPodaci.ModulElasticnosti, ulazniPodaci.MomentInercije, ulazniPodaci.KoeficijentDuzineIzvijanja, ulazniPodaci.Raspon) / 1000.0
-                .Text &= "Vrednost kriticne sile: Pkr = " & vrednostKriticneSile.ToString("0.0") & " [kN]" & vbCrLf
-                vrednostKriticneSile = ProracunOsnovnihVelicina.ProracunKriticnogNapona(ulazniPodaci.ModulElasticnosti, ulazniPodaci.MomentInercije, ulazniPodaci.KoeficijentDuzineIzvijanja, ulazniPodaci.Raspon, ulazniPodaci.PovrsinaPreseka) / 1000000.0
-                .Text &= "Kriticni napon: SigmaK = " & vrednostKriticneSile.ToString("0.0") & " [MPa]" & vbCrLf
-                vrednostKriticneSile = ProracunOsnovnihVelicina.ProracunPoluprecnikaInercije(ulazniPodaci.MomentInercije, ulazniPodaci.PovrsinaPreseka) * 100.0
-                .Text &= "Poluprecnik inercije: i = " & vrednostKriticneSile.ToString("0.000") & " [cm]" & vbCrLf
-                vrednostKriticneSile = ProracunOsnovnihVelicina.ProracunVitkosti(ulazniPodaci.MomentInercije, ulazniPodaci.KoeficijentDuzineIzvijanja, ulazniPodaci.Raspon, ulazniPodaci.PovrsinaPreseka)
-                .Text &= "Vitkost: lambda = " & vrednostKriticneSile.ToString("0.0") & vbCrLf
-                vrednostKriticneSile = ProracunOsnovnihVelicina.ProracunNaponaNaGraniciProporcionalnosti(ulazniPodaci.KoeficijentZaNapon, ulazniPodaci.NaponNaGraniciRazvlacenja) / 1000000.0
-                .Text &= "Napon na granici proporcionalnosti: SigmaP = " & vrednostKriticneSile.ToString("0.0") & " [MPa]" & vbCrLf
+                rezultat = ProracunOsnovnihVelicina.ProracunKriticneSile(ulazniPodaci.ModulElasticnosti, ulazniPodaci.MomentInercije, ulazniPodaci.KoeficijentDuzineIzvijanja, ulazniPodaci.Raspon) / 1000.0
+                .Text &= "Vrednost kriticne sile: Pkr = " & rezultat.ToString("0.0") & " [kN]" & vbCrLf
+                rezultat = ProracunOsnovnihVelicina.ProracunKriticnogNapona(ulazniPodaci.ModulElasticnosti, ulazniPodaci.MomentInercije, ulazniPodaci.KoeficijentDuzineIzvijanja, ulazniPodaci.Raspon, ulazniPodaci.PovrsinaPreseka) / 1000000.0
+                .Text &= "Kriticni napon: SigmaK = " & rezultat.ToString("0.0") & " [MPa]" & vbCrLf
+                rezultat = ProracunOsnovnihVelicina.ProracunPoluprecnikaInercije(ulazniPodaci.MomentInercije, ulazniPodaci.PovrsinaPreseka) * 100.0
+                .Text &= "Poluprecnik inercije: i = " & rezultat.ToString("0.000") & " [cm]" & vbCrLf
+                rezultat = ProracunOsnovnihVelicina.ProracunVitkosti(ulazniPodaci.MomentInercije, ulazniPodaci.KoeficijentDuzineIzvijanja, ulazniPodaci.Raspon, ulazniPodaci.PovrsinaPreseka)
+                .Text &= "Vitkost: lambda = " & rezultat.ToString("0.0") & vbCrLf
+                rezultat = ProracunOsnovnihVelicina.ProracunNaponaNaGraniciProporcionalnosti(ulazniPodaci.KoeficijentZaNapon, ulazniPodaci.NaponNaGraniciRazvlacenja) / 1000000.0
+                .Text &= "Napon na granici proporcionalnosti: SigmaP = " & rezultat.ToString("0.0") & " [MPa]" & vbCrLf
                 ' This is the three-argument overload of ProracunVitkosti, not the four-argument
                 ' one used for lambda above.
-                vrednostKriticneSile = ProracunOsnovnihVelicina.ProracunVitkosti(ulazniPodaci.ModulElasticnosti, ulazniPodaci.KoeficijentZaNapon, ulazniPodaci.NaponNaGraniciRazvlacenja)
-                .Text &= "Vitkost na granici proporcionalnosti: lambdaP = " & vrednostKriticneSile.ToString("0.0") & vbCrLf
+                rezultat = ProracunOsnovnihVelicina.ProracunVitkosti(ulazniPodaci.ModulElasticnosti, ulazniPodaci.KoeficijentZaNapon, ulazniPodaci.NaponNaGraniciRazvlacenja)
+                .Text &= "Vitkost na granici proporcionalnosti: lambdaP = " & rezultat.ToString("0.0") & vbCrLf
             End With
         Else
             ' Back in input mode, the previous report and sketch are cleared.
