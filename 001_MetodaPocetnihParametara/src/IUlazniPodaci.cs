@@ -1,5 +1,3 @@
-using MetodaPocetnihParametara;
-
 namespace MetodaPocetnihParametara
 {
 	/// <summary>

@@ -37,17 +37,14 @@ namespace MetodaPocetnihParametara
 				if(ko == "Ma"){
 					// Va and Vb have opposite signs for an end moment, so they always add to zero.
 					// Example: Ma=10, L=5 gives Va=-2, Vb=2.
-					double vrednost = -(Ma/L);
-					return vrednost;
+					return -(Ma/L);
 				}
 				if(ko == "Mb"){
-					double vrednost = Mb/L;
-					return vrednost;
+					return Mb/L;
 				}
 				if(ko == "p"){
 					// The uniform load is split evenly: p=4, L=6 gives Va=Vb=12.
-					double vrednost = 0.5*p*L;
-					return vrednost;
+					return 0.5*p*L;
 				}
 				return 0;
 			}
@@ -63,16 +60,13 @@ namespace MetodaPocetnihParametara
 			/// <returns>Vrednost veličine Vb</returns>
 			public override double RacunajVb(string ko, double L, double Ma, double Mb, double p){
 				if(ko == "Ma"){
-					double vrednost = Ma/L;
-					return vrednost;
+					return Ma/L;
 				}
 				if(ko == "Mb"){
-					double vrednost = -(Mb/L);
-					return vrednost;
+					return -(Mb/L);
 				}
 				if(ko == "p"){
-					double vrednost = 0.5*p*L;
-					return vrednost;
+					return 0.5*p*L;
 				}
 				return 0;
 			}
@@ -80,8 +74,7 @@ namespace MetodaPocetnihParametara
 			
 			#region RacunajK
 			public override double RacunajK(double S, double E, double I){
-				double vrednost = Math.Sqrt(Math.Abs(S)/(E*I));
-				return vrednost;
+				return Math.Sqrt(Math.Abs(S)/(E*I));
 			}
 			#endregion
 
@@ -90,17 +83,14 @@ namespace MetodaPocetnihParametara
 				if(ko == "Ma"){
 					// The sin(kL) denominator is zero when kL is a multiple of pi, so the slope
 					// becomes infinite or NaN there. Small kL loses precision.
-					double vrednost = Ma*L/(E*I)*((Math.Sin(k*L)-k*L*Math.Cos(k*L))/(Math.Pow(k*L, 2)*Math.Sin(k*L)));
-					return vrednost;
+					return Ma*L/(E*I)*((Math.Sin(k*L)-k*L*Math.Cos(k*L))/(Math.Pow(k*L, 2)*Math.Sin(k*L)));
 				}
 				if(ko == "Mb"){
-					double vrednost = Mb*L/(E*I)*((k*L-Math.Sin(k*L))/(Math.Pow(k*L, 2)*Math.Sin(k*L)));
-					return vrednost;
+					return Mb*L/(E*I)*((k*L-Math.Sin(k*L))/(Math.Pow(k*L, 2)*Math.Sin(k*L)));
 				}
 				if(ko == "p"){
 					// Same singularity at sin(kL)=0; the (1-cos kL)/sin kL term equals tan(kL/2).
-					double vrednost = p*Math.Pow(L, 3)/(24*E*I)*(24/Math.Pow(k*L, 3))*((1-Math.Cos(k*L))/Math.Sin(k*L)-(k*L)/2);
-					return vrednost;
+					return p*Math.Pow(L, 3)/(24*E*I)*(24/Math.Pow(k*L, 3))*((1-Math.Cos(k*L))/Math.Sin(k*L)-(k*L)/2);
 				}
 				return 0;
 			}
@@ -111,18 +101,15 @@ namespace MetodaPocetnihParametara
 				if(ko == "Ma"){
 					// The series uses fiNula, the slope at x=0, as its initial parameter; at x=0
 					// every term is zero, so deflection at support A is zero.
-					double vrednost = fiNula*Math.Sin(k*x)/k-Ma*(1-Math.Cos(k*x))/S-Rv*(k*x-Math.Sin(k*x))/(k*S);
-					return vrednost;
+					return fiNula*Math.Sin(k*x)/k-Ma*(1-Math.Cos(k*x))/S-Rv*(k*x-Math.Sin(k*x))/(k*S);
 				}
 				if(ko == "Mb"){
-					double vrednost = fiNula*Math.Sin(k*x)/k-Rv*(k*x-Math.Sin(k*x))/(k*S);
-					return vrednost;
+					return fiNula*Math.Sin(k*x)/k-Rv*(k*x-Math.Sin(k*x))/(k*S);
 				}
 				if(ko == "p"){
 					// The last two terms add the uniform load; for small kx they nearly cancel, so
 					// results near x=0 are sensitive to rounding.
-					double vrednost = fiNula*Math.Sin(k*x)/k-Rv*(k*x-Math.Sin(k*x))/(k*S)+p*Math.Pow(x, 2)/(2*S)-p*(1-Math.Cos(k*x))/(Math.Pow(k, 2)*S);
-					return vrednost;
+					return fiNula*Math.Sin(k*x)/k-Rv*(k*x-Math.Sin(k*x))/(k*S)+p*Math.Pow(x, 2)/(2*S)-p*(1-Math.Cos(k*x))/(Math.Pow(k, 2)*S);
 				}
 				return 0;
 			}
@@ -133,16 +120,13 @@ namespace MetodaPocetnihParametara
 				if(ko == "Ma"){
 					// This is the derivative of the deflection formula for the same case; keep the
 					// two in step when either changes.
-					double vrednost = fiNula*Math.Cos(k*x)-Ma*k*Math.Sin(k*x)/S-Rv*(1-Math.Cos(k*x))/S;
-					return vrednost;
+					return fiNula*Math.Cos(k*x)-Ma*k*Math.Sin(k*x)/S-Rv*(1-Math.Cos(k*x))/S;
 				}
 				if(ko == "Mb"){
-					double vrednost = fiNula*Math.Cos(k*x)-Rv*(1-Math.Cos(k*x))/S;
-					return vrednost;
+					return fiNula*Math.Cos(k*x)-Rv*(1-Math.Cos(k*x))/S;
 				}
 				if(ko == "p"){
-					double vrednost = fiNula*Math.Cos(k*x)-Rv*(1-Math.Cos(k*x))/S+p*x/S-p*Math.Sin(k*x)/(k*S);
-					return vrednost;
+					return fiNula*Math.Cos(k*x)-Rv*(1-Math.Cos(k*x))/S+p*x/S-p*Math.Sin(k*x)/(k*S);
 				}
 				return 0;
 			}
@@ -153,18 +137,15 @@ namespace MetodaPocetnihParametara
 				if(ko == "Ma"){
 					// At x=0 this reduces to Ma, the applied end moment; for the Mb case the
 					// moment at A is zero.
-					double vrednost = fiNula*E*I*k*Math.Sin(k*x)+Ma*Math.Cos(k*x)+Rv*Math.Sin(k*x)/k;
-					return vrednost;
+					return fiNula*E*I*k*Math.Sin(k*x)+Ma*Math.Cos(k*x)+Rv*Math.Sin(k*x)/k;
 				}
 				if(ko == "Mb"){
-					double vrednost = fiNula*E*I*k*Math.Sin(k*x)+Rv*Math.Sin(k*x)/k;
-					return vrednost;
+					return fiNula*E*I*k*Math.Sin(k*x)+Rv*Math.Sin(k*x)/k;
 				}
 				if(ko == "p"){
 					// At x=0 the last two terms cancel, so the moment at support A is zero under
 					// uniform load.
-					double vrednost = fiNula*E*I*k*Math.Sin(k*x)+Rv*Math.Sin(k*x)/k-p/Math.Pow(k, 2)+p*Math.Cos(k*x)/Math.Pow(k, 2);
-					return vrednost;
+					return fiNula*E*I*k*Math.Sin(k*x)+Rv*Math.Sin(k*x)/k-p/Math.Pow(k, 2)+p*Math.Cos(k*x)/Math.Pow(k, 2);
 				}
 				return 0;
 			}
@@ -173,17 +154,14 @@ namespace MetodaPocetnihParametara
 			#region RacunajPoprecnuSilu
 			public override double RacunajPoprecnuSilu(string ko, double x, double Rv, double p){
 				if(ko == "Ma"){
-					double vrednost = Rv;
-					return vrednost;
+					return Rv;
 				}
 				if(ko == "Mb"){
-					double vrednost = Rv;
-					return vrednost;
+					return Rv;
 				}
 				if(ko == "p"){
 					// Shear falls linearly from Va at x=0; with Va=pL/2 it reaches -pL/2 at x=L.
-					double vrednost = Rv-p*x;
-					return vrednost;
+					return Rv-p*x;
 				}
 				return 0;
 			}
